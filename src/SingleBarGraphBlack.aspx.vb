@@ -89,7 +89,7 @@ Public Class webcomponent_test_black_singlebargraphblack_aspx
 
     <DebuggerNonUserCode()>
     Public Overrides Function GetTypeHashCode() As Integer
-        Return -957128423
+        Return 953806025
     End Function
 
     <DebuggerNonUserCode()>
