@@ -5,8 +5,8 @@ Imports GalmelioPAA
 
 Namespace ASP
 ''' <summary>
-''' Dark multiple bar chart page. It has no addColumn calls, so TheData alone must carry the rows
-''' for data.addRows.
+''' Dark multiple bar chart page. It has no addColumn calls, so TheData alone must carry the header
+''' row and the rows for arrayToDataTable.
 ''' </summary>
 Public Class webcomponent_test_black_multiplebargraphblack_aspx
     Inherits GalmelioPAA.MultipleBarGraphBlack
